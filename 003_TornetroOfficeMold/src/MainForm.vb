@@ -1,0 +1,144 @@
+Imports Tornetro.Office
+
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region "声明模块级变量 Private locale fields"
+    Private m_reporthelper As ReportHelper
+    Private m_AllReportPlanInfo As ReportPlanInfoCollection
+    Private m_Currentreportplan As ReportPlan
+#End Region
+
+#Region "参数表单数组处理"
+
+    Private Sub MainToolStrip_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MainToolStrip.ItemClicked
+
+    End Sub
+
+    '在更改所选单元格中的值时引发。
+    Private Sub FieldsDataGridView_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FieldsDataGridView.CellValueChanged
+
+        Dim datagrid As DataGridView = CType(sender, DataGridView)
+        ' Only a dirty cell goes back into edit mode; False leaves the cell's text unselected.
+        If datagrid.IsCurrentCellDirty = True Then
+            On Error Resume Next
+            datagrid.BeginEdit(False)
+        End If
+    End Sub
+   
+    '在将某个按键作为键进行处理之前发生。
+    Private Sub FieldsDataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FieldsDataGridView.KeyDown
+
+        If e.KeyCode = System.Windows.Forms.Keys.Enter Then
+            ' Suppressing the key press keeps Enter from moving the grid to the next row, and
+            ' EndEdit commits the value typed into the current cell.
+            e.SuppressKeyPress = True
+            Me.FieldsDataGridView.EndEdit()
+        End If
+    End Sub
+
+    '控件的可见部分发生更改时发生。
+    Private Sub FieldsDataGridView_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+        ' Hides the overlay input controls when the grid scrolls.
+        InputTextBox.Visible = False
+        InputNumericUpDown.Visible = False
+        InputDateTimePicker.Visible = False
+    End Sub
+
+
+#End Region
+
+#Region "表单与报表文件处理 Private locale MethodsDocuments"
+
+    'Close documents.
+    Private Sub CloseMoldDocs()
+        ' The plan is released before the helper. Each field is set to Nothing after Dispose, so
+        ' calling this again, or with nothing open, does nothing.
+        If Not (m_Currentreportplan Is Nothing) Then
+            m_Currentreportplan.Dispose()
+            m_Currentreportplan = Nothing
+        End If
+
+        If Not (Me.m_reporthelper Is Nothing) Then
+            Me.m_reporthelper.Dispose()
+            Me.m_reporthelper = Nothing
+        End If
+
+    End Sub
+
+    Private Sub New2MenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.CloseMoldDocs()
+    End Sub
+
+
+#End Region
+
+#Region "辅助和设置方法Locale help and settings Methods"
+
+    Private Sub output(ByVal s As String)
+        MessageBox.Show(s, "模架计算", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub MoldHelper_ThreadException(ByVal sender As Object, ByVal e As ExceptionEventArgs)
+        ' Thread exceptions go to the status log in red rather than to a message box.
+        Me.UpdateStatus("ThreadException:" & e.Exception.Message, Color.Red)
+    End Sub
+
+    Private Sub MoldHelper_Progress(ByVal sender As Object, ByVal e As ProgressEventArgs)
+        With e
+            If .Type = Tornetro.Office.ProgressEventArgs.ProgressType.Percent Then
+            ElseIf .Type = ProgressEventArgs.ProgressType.Step Then
+            End If
+        End With
+    End Sub
+    Private Sub MoldHelper_Operate(ByVal sender As Object, ByVal e As OperateEventArgs)
+        With e
+            If .Type = Tornetro.Office.OperateEventArgs.OperateType.SetText Then
+                ' SetText entries use Color.Empty, while Log entries carry the colour supplied by
+                ' the event.
+                UpdateStatus(.Content, Color.Empty)
+            ElseIf .Type = OperateEventArgs.OperateType.Log Then
+                UpdateStatus(.Content, .Color)
+            End If
+        End With
+    End Sub
+
+    Private Sub MoldHelper_Completed(ByVal sender As Object, ByVal e As CompletedEventArgs)
+        With e
+            If .Type = Tornetro.Office.CompletedEventArgs.CompletedType.OK Then
+                UpdateStatus("Completed.", Color.Green)
+            ElseIf .Type = CompletedEventArgs.CompletedType.Nothing Then
+                UpdateStatus("No result.", Color.Green)
+            ' A user cancel is logged green like a normal finish. Only the Error result is shown
+            ' in red, still under the "Completed:" prefix.
+            ElseIf .Type = CompletedEventArgs.CompletedType.UserCancel Then
+                UpdateStatus("UserCancel:" & .Content, Color.Green)
+            ElseIf .Type = CompletedEventArgs.CompletedType.Error Then
+                UpdateStatus("Completed:" & .Content, Color.Red)
+            End If
+        End With
+    End Sub
+#End Region
+
+#Region "页面导航与设置Locales page navigation and the settings"
+
+
+    Private Sub tpMain_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub tpMain_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub tpMain_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub MoldMainForm_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    End Sub
+
+#End Region
+
+End Class
