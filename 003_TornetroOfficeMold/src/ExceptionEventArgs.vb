@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Namespace Global.Tornetro.Office
 
 ''' <summary>
 ''' 异常事件参数
@@ -60,3 +61,4 @@ Public Class ExceptionEventArgs
 
 
 End Class
+End Namespace

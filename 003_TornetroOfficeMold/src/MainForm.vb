@@ -79,13 +79,29 @@ Partial Public Class MainForm
 
 #Region "辅助和设置方法Locale help and settings Methods"
 
+    ''' <summary>
+    ''' Appends a row (time, message, source) to the work-state list; Color.Empty keeps the list's
+    ''' own colour. Safe to call from any thread.
+    ''' </summary>
+    Private Sub UpdateStatus(ByVal message As String, ByVal color As Color)
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of String, Color)(AddressOf UpdateStatus), message, color)
+            Return
+        End If
+        Dim item As ListViewItem = WorkstateListView.Items.Add(Now.ToString("HH:mm:ss"))
+        item.SubItems.Add(message)
+        item.SubItems.Add(If(m_Currentreportplan Is Nothing, "", m_Currentreportplan.Name))
+        If Not color.IsEmpty Then item.ForeColor = color
+        item.EnsureVisible()
+    End Sub
+
     Private Sub output(ByVal s As String)
         MessageBox.Show(s, "模架计算", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub MoldHelper_ThreadException(ByVal sender As Object, ByVal e As ExceptionEventArgs)
         ' Thread exceptions go to the status log in red rather than to a message box.
-        Me.UpdateStatus("ThreadException:" & e.Exception.Message, Color.Red)
+        Me.UpdateStatus("ThreadException:" & e.Message, Color.Red)
     End Sub
 
     Private Sub MoldHelper_Progress(ByVal sender As Object, ByVal e As ProgressEventArgs)
@@ -100,9 +116,9 @@ Partial Public Class MainForm
             If .Type = Tornetro.Office.OperateEventArgs.OperateType.SetText Then
                 ' SetText entries use Color.Empty, while Log entries carry the colour supplied by
                 ' the event.
-                UpdateStatus(.Content, Color.Empty)
+                UpdateStatus(.Operate, Color.Empty)
             ElseIf .Type = OperateEventArgs.OperateType.Log Then
-                UpdateStatus(.Content, .Color)
+                UpdateStatus(.Operate, .Color)
             End If
         End With
     End Sub

@@ -1,3 +1,4 @@
+Namespace Global.Tornetro.Office
 ''' <summary>
 ''' 操作事件
 ''' </summary>
@@ -17,9 +18,18 @@ Public Class OperateEventArgs
         ''' 特殊操作
         ''' </summary>
         Special = 1
+        ''' <summary>
+        ''' 显示当前步骤
+        ''' </summary>
+        SetText = 2
+        ''' <summary>
+        ''' 记录日志
+        ''' </summary>
+        Log = 3
     End Enum
 
     Dim _type As OperateType
+    Dim _color As System.Drawing.Color
 
     ''' <summary>
     ''' With no type argument, _type keeps its zero default, Normal, so this overload reports a
@@ -35,6 +45,11 @@ Public Class OperateEventArgs
         _operate = operate
         _type = type
     End Sub
+    Sub New(ByVal operate As String, ByVal type As OperateType, ByVal color As System.Drawing.Color)
+        _operate = operate
+        _type = type
+        _color = color
+    End Sub
     ''' <summary>
     ''' 操作内容
     ''' </summary>
@@ -49,4 +64,13 @@ Public Class OperateEventArgs
             Return _type
         End Get
     End Property
+    ''' <summary>
+    ''' 日志的颜色
+    ''' </summary>
+    ReadOnly Property Color() As System.Drawing.Color
+        Get
+            Return _color
+        End Get
+    End Property
 End Class
+End Namespace

@@ -34,10 +34,10 @@ Public Class PlansForm
         Dim b As Boolean = True
         Do While b
             For Each c As ReportPlanInfo In list
-                If d.Id = c.Id Then
+                If d.PlanId = c.PlanId Then
                     ' After a new Guid is drawn, the scan restarts from the first plan, because
                     ' the new value must be checked against every plan, not just the rest.
-                    d.Id = Guid.NewGuid
+                    d.PlanId = Guid.NewGuid
                     Continue Do
 
                 End If

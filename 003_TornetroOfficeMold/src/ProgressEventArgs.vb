@@ -1,3 +1,4 @@
+Namespace Global.Tornetro.Office
 ''' <summary>
 ''' 进度事件参数
 ''' </summary>
@@ -26,6 +27,14 @@ Public Class ProgressEventArgs
         ''' 错误
         ''' </summary>
         [Err] = 3
+        ''' <summary>
+        ''' 百分比
+        ''' </summary>
+        Percent = 4
+        ''' <summary>
+        ''' 步骤
+        ''' </summary>
+        [Step] = 5
     End Enum
     ''' <summary>
     ''' Value is stored unchecked and has no implied range or unit.
@@ -60,3 +69,4 @@ Public Class ProgressEventArgs
         End Get
     End Property
 End Class
+End Namespace

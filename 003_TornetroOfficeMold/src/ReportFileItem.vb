@@ -27,7 +27,14 @@ Public Class ReportFileItem
     ''' </summary>
     Public ReadOnly Property FileType() As FileTypes
         Get
-
+            Select Case IO.Path.GetExtension(Path).ToLowerInvariant()
+                Case ".doc", ".docx", ".docm", ".dot", ".dotx", ".dotm"
+                    Return FileTypes.Word
+                Case ".xls", ".xlsx", ".xlsm", ".xlt", ".xltx", ".xltm"
+                    Return FileTypes.Excel
+                Case Else
+                    Return FileTypes.Other
+            End Select
         End Get
 
     End Property

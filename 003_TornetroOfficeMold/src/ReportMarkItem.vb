@@ -78,6 +78,43 @@ Public Class ReportMarkItem
 
     Public Property FormatString() As String
 
+    ''' <summary>
+    ''' 获取标记的文本：各字段的值按其类型读出，再用格式化字符串组成。
+    ''' With no FormatString the values are joined as they are.
+    ''' </summary>
+    Public ReadOnly Property Text() As String
+        Get
+            Dim values As New List(Of Object)
+            For Each name As String In FieldNames_
+                values.Add(FieldValue(Fields_(name)))
+            Next
+            If String.IsNullOrEmpty(FormatString) Then Return String.Concat(values)
+            Return String.Format(FormatString, values.ToArray())
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A field's value read as its ValueType: a field with no value takes its DefaultValue, a
+    ''' Predefined field always does; an empty value stays an empty string.
+    ''' </summary>
+    Friend Shared Function FieldValue(ByVal field As ReportFieldItem) As Object
+        Dim value As String = field.Value
+        If field.ValueGrundlagen = ReportFieldItem.ValueGrundlagens.Predefined OrElse String.IsNullOrEmpty(value) Then
+            value = field.DefaultValue
+        End If
+        If String.IsNullOrEmpty(value) Then Return ""
+        Select Case field.ValueType
+            Case ReportFieldItem.ValueTypes.DateType
+                Return CDate(value)
+            Case ReportFieldItem.ValueTypes.NumberType, ReportFieldItem.ValueTypes.MoneyType
+                Return CDec(value)
+            Case ReportFieldItem.ValueTypes.BooleanType
+                Return CBool(value)
+            Case Else
+                Return value
+        End Select
+    End Function
+
 #End Region
 
 

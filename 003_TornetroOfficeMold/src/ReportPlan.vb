@@ -7,6 +7,7 @@ Imports Tornetro.Office.Mold.ReportMarkItem
 ''' 报表的计划信息
 ''' </summary>
 Public Class ReportPlan
+    Implements IDisposable
 
     ''' <summary>
     ''' 名称
@@ -32,11 +33,16 @@ Public Class ReportPlan
     ''' Read-only, so callers cannot swap in another collection, but they can still add or remove
     ''' fields through it.
     ''' </summary>
-    Public ReadOnly Property Fields As ReportFieldItemCollection
+    Public ReadOnly Property Fields As New ReportFieldItemCollection
 
     ''' <summary>
     ''' The same holds for files: the reference is fixed from outside, the contents are not.
     ''' </summary>
-    Public ReadOnly Property Files As ReportFileItemCollection
+    Public ReadOnly Property Files As New ReportFileItemCollection
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fields.Clear()
+        Files.Clear()
+    End Sub
 
 End Class
