@@ -50,7 +50,6 @@ Public Class ComingExcelRibbon
                 End If
                 If group.Visible Then
                     tabIsVisible = True
-                    Exit For
                 End If
             Next
             If Not tabIsVisible Then
@@ -125,6 +124,7 @@ Public Class ComingExcelRibbon
         menu.Items.Add(aButton)
 
         Me.Tabs(0).Groups.Add(mainGroup)
+        Me.Tabs(0).Visible = True
         Me.Name = "ComingRibbon"
         Me.RibbonType = "Microsoft.Excel.Workbook"
 

@@ -1,0 +1,3 @@
+Public Class DonationForm
+
+End Class
