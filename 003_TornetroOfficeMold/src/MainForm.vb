@@ -13,7 +13,44 @@ Partial Public Class MainForm
 #Region "参数表单数组处理"
 
     Private Sub MainToolStrip_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MainToolStrip.ItemClicked
+        If e.ClickedItem Is StartToolStripButton Then
+            StartReport()
+        ElseIf e.ClickedItem Is StopStripButton Then
+            If m_reporthelper IsNot Nothing Then m_reporthelper.Stop()
+        ElseIf e.ClickedItem Is OptionToolStripButton Then
+            OptionDialog.ShowOption(Me)
+        ElseIf e.ClickedItem Is AboutToolStripButton Then
+            Using frm As New AboutDialog
+                frm.ShowDialog(Me)
+            End Using
+        End If
+    End Sub
 
+    ''' <summary>
+    ''' Copies the grid's values into the plan's fields and starts the report; a required field
+    ''' left empty is refused.
+    ''' </summary>
+    Private Sub StartReport()
+        If m_Currentreportplan Is Nothing Then
+            output("请先选择方案。")
+            Return
+        End If
+        FieldsDataGridView.EndEdit()
+        For Each row As DataGridViewRow In FieldsDataGridView.Rows
+            Dim field As ReportFieldItem = m_Currentreportplan.Fields(CStr(row.Cells(0).Value))
+            field.Value = CStr(row.Cells(1).Value)
+            If field.Required AndAlso String.IsNullOrEmpty(field.Value) Then
+                output(String.Format("请填写必填项：{0}", field.Name))
+                Return
+            End If
+        Next
+        If m_reporthelper IsNot Nothing Then m_reporthelper.Dispose()
+        m_reporthelper = New ReportHelper(m_Currentreportplan)
+        AddHandler m_reporthelper.ThreadException, AddressOf MoldHelper_ThreadException
+        AddHandler m_reporthelper.Progress, AddressOf MoldHelper_Progress
+        AddHandler m_reporthelper.Operate, AddressOf MoldHelper_Operate
+        AddHandler m_reporthelper.Completed, AddressOf MoldHelper_Completed
+        m_reporthelper.Start()
     End Sub
 
     '在更改所选单元格中的值时引发。
@@ -65,6 +102,56 @@ Partial Public Class MainForm
             Me.m_reporthelper = Nothing
         End If
 
+    End Sub
+
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        m_AllReportPlanInfo = ReportPlanHelper.PlanInfoList
+        FillPlanMenu()
+        With m_AllReportPlanInfo
+            If .Contains(.DefaultPlan) AndAlso .Item(.DefaultPlan).State = ReportPlanInfo.ReportPlanState.Regular Then OpenPlan(.Item(.DefaultPlan))
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' One item per plan in Regular state, then the item that opens the plan manager.
+    ''' </summary>
+    Private Sub FillPlanMenu()
+        With TemplateToolStripDropDownButton.DropDownItems
+            .Clear()
+            For Each info As ReportPlanInfo In m_AllReportPlanInfo
+                If info.State = ReportPlanInfo.ReportPlanState.Regular Then .Add(info.Name, My.Resources.document16).Tag = info
+            Next
+            .Add(New ToolStripSeparator)
+            .Add("方案管理...")
+        End With
+    End Sub
+
+    Private Sub TemplateToolStripDropDownButton_DropDownItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles TemplateToolStripDropDownButton.DropDownItemClicked
+        If TypeOf e.ClickedItem.Tag Is ReportPlanInfo Then
+            OpenPlan(e.ClickedItem.Tag)
+            Return
+        End If
+        Using frm As New PlansForm(m_AllReportPlanInfo)
+            frm.Text = "方案管理"
+            frm.ShowDialog(Me)
+            If frm.Changed Then
+                ReportPlanHelper.SavePlanState(m_AllReportPlanInfo)
+                FillPlanMenu()
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Closes the open plan, loads this one and lists its user-input fields with their defaults.
+    ''' </summary>
+    Private Sub OpenPlan(ByVal info As ReportPlanInfo)
+        Me.CloseMoldDocs()
+        m_Currentreportplan = ReportPlanHelper.LoadFromFile(info.Path)
+        FieldsDataGridView.Rows.Clear()
+        For Each field As ReportFieldItem In m_Currentreportplan.Fields
+            If field.ValueGrundlagen = ReportFieldItem.ValueGrundlagens.UserInput Then FieldsDataGridView.Rows.Add(field.Name, field.DefaultValue)
+        Next
+        ReportNameLabel.Text = m_Currentreportplan.Name
     End Sub
 
     Private Sub New2MenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -127,6 +214,8 @@ Partial Public Class MainForm
         With e
             If .Type = Tornetro.Office.CompletedEventArgs.CompletedType.OK Then
                 UpdateStatus("Completed.", Color.Green)
+                MessageBoxForm._instance = New MessageBoxForm With {.Message = "报表已生成：" & m_Currentreportplan.Name}
+                MessageBoxForm._instance.Show()
             ElseIf .Type = CompletedEventArgs.CompletedType.Nothing Then
                 UpdateStatus("No result.", Color.Green)
             ' A user cancel is logged green like a normal finish. Only the Error result is shown

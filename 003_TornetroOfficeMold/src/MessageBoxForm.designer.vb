@@ -30,6 +30,7 @@ Partial Class MessageBoxForm
         '
         'Timer1
         '
+        Me.Timer1.Interval = 5000
         '
         'LabelMessage
         '
@@ -41,6 +42,7 @@ Partial Class MessageBoxForm
         '
         'Timer2
         '
+        Me.Timer2.Interval = 50
         '
         'MessageBoxForm
         '

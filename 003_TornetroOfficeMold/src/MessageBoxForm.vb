@@ -53,6 +53,13 @@ Public Class MessageBoxForm
 
     End Sub
 
+    Private Sub MessageBoxForm_Load(ByVal d As Object, ByVal e As System.EventArgs) Handles Me.Load
+        pStepX = 2
+        pStepY = 2
+        Timer1.Start()
+        Timer2.Start()
+    End Sub
+
     Private Sub MessageBoxForm_Paint(ByVal d As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
     End Sub
 End Class

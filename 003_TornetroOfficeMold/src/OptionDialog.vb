@@ -1,6 +1,24 @@
 Public Class OptionDialog
     Shared _option As OptionDialog = New OptionDialog
 
+    ''' <summary>
+    ''' Shows the shared dialog with the saved options; OK saves them, Cancel leaves them.
+    ''' </summary>
+    Public Shared Function ShowOption(ByVal owner As IWin32Window) As DialogResult
+        With _option
+            .PathTextBox.Text = My.Settings.ReportPath
+            .CreateFolderCheckBox.Checked = My.Settings.CreateFolder
+            .OpenFolderCheckBox.Checked = My.Settings.OpenFolder
+            ShowOption = .ShowDialog(owner)
+            If ShowOption = DialogResult.OK Then
+                My.Settings.ReportPath = .PathTextBox.Text
+                My.Settings.CreateFolder = .CreateFolderCheckBox.Checked
+                My.Settings.OpenFolder = .OpenFolderCheckBox.Checked
+                My.Settings.Save()
+            End If
+        End With
+    End Function
+
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         ' Hiding instead of closing keeps this form and its values for reuse.

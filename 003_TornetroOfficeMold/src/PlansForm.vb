@@ -8,6 +8,7 @@ Public Class PlansForm
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         Me.list = list
+        Init()
     End Sub
     Public ReadOnly Property Changed() As Boolean
         Get
@@ -22,6 +23,8 @@ Public Class PlansForm
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim p As ReportPlanInfo = frm.Source
                 Call Init(p)
+                list.Add(p)
+                Init()
 
             End If
         End Using
@@ -53,6 +56,7 @@ Public Class PlansForm
                 ' The row index is used as a position in list, so ListView1 rows must stay in list
                 ' order. MultiSelect is off, so only one row can be selected.
                 list.RemoveAt(ListView1.SelectedIndices(0))
+                Init()
 
             End If
 
@@ -86,11 +90,39 @@ Public Class PlansForm
         ' DeleteButton starts disabled in the designer, and only this handler turns it on.
         Me.DeleteButton.Enabled = ListView1.SelectedIndices.Count > 0
     End Sub
+    ''' <summary>
+    ''' Lists the plans in the list's order; the default plan is shown in bold.
+    ''' </summary>
     Private Sub Init()
-
+        ListView1.Items.Clear()
+        For Each p As ReportPlanInfo In list
+            With ListView1.Items.Add(p.Name)
+                .SubItems.Add(p.State.ToString())
+                .SubItems.Add(p.Author)
+                .SubItems.Add(If(p.Version Is Nothing, "", p.Version.ToString()))
+                If p.PlanId = list.DefaultPlan Then .Font = New Font(ListView1.Font, FontStyle.Bold)
+            End With
+        Next
+        Me.DeleteButton.Enabled = False
     End Sub
 
     Private Sub DefaultToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultToolStripButton.Click
+        If ListView1.SelectedIndices.Count > 0 Then
+            list.DefaultPlan = list(ListView1.SelectedIndices(0)).PlanId
+            Init()
+        End If
+    End Sub
 
+    ''' <summary>
+    ''' Keeps the serial the user typed with the plan; nothing here marks the plan registered.
+    ''' </summary>
+    Private Sub RegToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegToolStripButton.Click
+        If ListView1.SelectedIndices.Count > 0 Then
+            Dim p As ReportPlanInfo = list(ListView1.SelectedIndices(0))
+            Using frm As New LicenseDialogs.KeyInfoForm()
+                frm.PlanId = p.PlanId
+                If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then p.Key = frm.Key
+            End Using
+        End If
     End Sub
 End Class

@@ -41,38 +41,47 @@ Partial Class KeyInfoForm
         '
         'Label1
         '
-        Me.Label1.Location = Nothing
+        Me.Label1.Location = New System.Drawing.Point(12, 45)
+        Me.Label1.Size = New System.Drawing.Size(52, 12)
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 1
         Me.Label1.Text = "机器码:"
         '
         'MachineTextBox
         '
-        Me.MachineTextBox.Location = Nothing
+        Me.MachineTextBox.Location = New System.Drawing.Point(70, 42)
+        Me.MachineTextBox.Size = New System.Drawing.Size(230, 21)
         Me.MachineTextBox.Name = "MachineTextBox"
+        Me.MachineTextBox.ReadOnly = True
         Me.MachineTextBox.TabIndex = 2
         '
         'SerialTextBox
         '
-        Me.SerialTextBox.Location = Nothing
+        Me.SerialTextBox.Location = New System.Drawing.Point(70, 72)
+        Me.SerialTextBox.Size = New System.Drawing.Size(230, 21)
         Me.SerialTextBox.Name = "SerialTextBox"
         Me.SerialTextBox.TabIndex = 3
         '
         'Label5
         '
-        Me.Label5.Location = Nothing
+        Me.Label5.Location = New System.Drawing.Point(12, 75)
+        Me.Label5.Size = New System.Drawing.Size(52, 12)
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 4
         Me.Label5.Text = "序列号:"
         '
         'OK
         '
+        Me.OK.Location = New System.Drawing.Point(210, 108)
         Me.OK.Name = "OK"
+        Me.OK.Size = New System.Drawing.Size(75, 23)
         Me.OK.Text = "保存"
         '
         'Cancel
         '
+        Me.Cancel.Location = New System.Drawing.Point(291, 108)
         Me.Cancel.Name = "Cancel"
+        Me.Cancel.Size = New System.Drawing.Size(75, 23)
         Me.Cancel.Text = "取消"
         '
         'RegError
@@ -81,25 +90,34 @@ Partial Class KeyInfoForm
         '
         'GuidTextBox
         '
-        Me.GuidTextBox.Location = Nothing
+        Me.GuidTextBox.Location = New System.Drawing.Point(70, 12)
+        Me.GuidTextBox.Size = New System.Drawing.Size(230, 21)
         Me.GuidTextBox.Name = "GuidTextBox"
+        Me.GuidTextBox.ReadOnly = True
         Me.GuidTextBox.TabIndex = 3
         '
         'Label2
         '
-        Me.Label2.Location = Nothing
+        Me.Label2.Location = New System.Drawing.Point(12, 15)
+        Me.Label2.Size = New System.Drawing.Size(52, 12)
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 4
         Me.Label2.Text = "授权码:"
         '
         'Copy
         '
-        Me.Copy.Location = Nothing
+        Me.Copy.Location = New System.Drawing.Point(306, 10)
+        Me.Copy.Size = New System.Drawing.Size(60, 23)
         Me.Copy.Name = "Copy"
         Me.Copy.Text = "复制"
         '
         'KeyInfoForm
         '
+        Me.AcceptButton = Me.OK
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.Cancel
+        Me.ClientSize = New System.Drawing.Size(380, 143)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.MachineTextBox)
         Me.Controls.Add(Me.SerialTextBox)
@@ -109,6 +127,12 @@ Partial Class KeyInfoForm
         Me.Controls.Add(Me.GuidTextBox)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Copy)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "KeyInfoForm"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "UI帐户授权"
         CType(Me.RegError, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
