@@ -204,7 +204,7 @@ Partial Public NotInheritable Class AboutForm
         Me.LicenseLinkLabel.TabIndex = 29
         Me.LicenseLinkLabel.TabStop = True
         Me.LicenseLinkLabel.Text = "用户协议"
-        Me.LicenseLinkLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LicenseLinkLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'CopyrightLabel
         '
