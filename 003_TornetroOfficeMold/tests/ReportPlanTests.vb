@@ -59,6 +59,7 @@ Public Class ReportPlanTests
         Dim info = ReportPlanHelper.GetReportPlanInfo(copy)
         Assert.Equal(ReportPlanInfo.ReportPlanState.LostFile, info.State)
         Assert.Equal(New Guid("6f1d3a52-8c4e-4b7a-9d2f-0c5e8a1b7f30"), info.PlanId)
+        Assert.Equal(ReportPlanInfo.ReportPlanState.Regular, ReportPlanHelper.GetReportPlanInfo(SamplePlan).State)
     End Sub
 
     <Fact>
