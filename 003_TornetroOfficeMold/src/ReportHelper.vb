@@ -127,9 +127,6 @@ Public Class ReportHelper
     ''' nothing, when the run was stopped between two marks.
     ''' </summary>
     Private Function Generate(item As ReportFileItem, target As String) As Boolean
-        If String.Equals(Path.GetFullPath(target), Path.GetFullPath(item.Path), StringComparison.OrdinalIgnoreCase) Then
-            Throw New IOException("输出文件就是模板本身：" & target)
-        End If
         Using stream As New MemoryStream()
             Dim template As Byte() = File.ReadAllBytes(item.Path)
             stream.Write(template, 0, template.Length)
@@ -143,11 +140,6 @@ Public Class ReportHelper
                     Using book As SpreadsheetDocument = SpreadsheetDocument.Open(stream, True)
                         If book.WorkbookPart Is Nothing Then Throw New FileFormatException(NotOpenXml & item.Path)
                         If Not FillMarks(item, Function(mark) FillExcel(book.WorkbookPart, mark)) Then Return False
-                        ' Formulas over the filled cells hold old results until Excel works them out again.
-                        With book.WorkbookPart.Workbook
-                            If .CalculationProperties Is Nothing Then .CalculationProperties = New S.CalculationProperties()
-                            .CalculationProperties.FullCalculationOnLoad = True
-                        End With
                     End Using
                 Case Else
                     Throw New NotSupportedException("不是 Word 或 Excel 模板：" & item.Path)
