@@ -131,6 +131,7 @@ Partial Public Class MainForm
             OpenPlan(e.ClickedItem.Tag)
             Return
         End If
+        TemplateToolStripDropDownButton.HideDropDown()
         Using frm As New PlansForm(m_AllReportPlanInfo)
             frm.Text = "方案管理"
             frm.ShowDialog(Me)

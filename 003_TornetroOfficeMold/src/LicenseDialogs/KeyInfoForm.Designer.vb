@@ -42,7 +42,7 @@ Partial Class KeyInfoForm
         'Label1
         '
         Me.Label1.Location = New System.Drawing.Point(12, 45)
-        Me.Label1.Size = New System.Drawing.Size(52, 12)
+        Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 1
         Me.Label1.Text = "机器码:"
@@ -65,7 +65,7 @@ Partial Class KeyInfoForm
         'Label5
         '
         Me.Label5.Location = New System.Drawing.Point(12, 75)
-        Me.Label5.Size = New System.Drawing.Size(52, 12)
+        Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 4
         Me.Label5.Text = "序列号:"
@@ -99,7 +99,7 @@ Partial Class KeyInfoForm
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(12, 15)
-        Me.Label2.Size = New System.Drawing.Size(52, 12)
+        Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 4
         Me.Label2.Text = "授权码:"
