@@ -46,11 +46,11 @@ Public Class ReportPlanHelper
         plans.DefaultPlan = New Guid(root.GetAttribute("DefaultPlan"))
         For Each node As XmlElement In root.SelectNodes("Plan")
             Dim plan As ReportPlanInfo
-            If CheckFile(node.GetAttribute("Path")) Then
+            Try
                 plan = GetReportPlanInfo(node.GetAttribute("Path"))
-            Else
+            Catch ex As Exception
                 plan = New ReportPlanInfo With {.Path = node.GetAttribute("Path"), .State = ReportPlanInfo.ReportPlanState.LostFile}
-            End If
+            End Try
             If plan.State = ReportPlanInfo.ReportPlanState.Regular Then
                 plan.State = [Enum].Parse(GetType(ReportPlanInfo.ReportPlanState), node.GetAttribute("State"))
             End If
