@@ -101,9 +101,13 @@ Public Class ExcelToolsTests
         Using form = ShowManager(sample)
             form.DisableButton.PerformClick()
             Assert.Equal("Disable", form.AddinsListView.Items(sample).Group.Name)
+            form.AddinsListView.Items(broken).Focused = True
+            form.AddinsListView.Items(broken).Selected = True
+            form.DisableButton.PerformClick()
         End Using
         Start()
         Assert.Equal(Addin.AddinAction.Disable, Tornetro.ExcelTools.Application.Addins(sample).Action)
+        Assert.Equal(Addin.AddinAction.Disable, Tornetro.ExcelTools.Application.Addins(broken).Action)
         Assert.False(ribbon.Tabs(0).Groups.Any(Function(g) g.Label = "示例"))
 
         Using form = ShowManager(sample)

@@ -40,7 +40,8 @@ Namespace Core
 
         ''' <summary>
         ''' Reads the add-in's information from its assembly and, unless it is disabled, creates it and lets it
-        ''' add its controls to the ribbon. A failure is kept as Error_Load with its messages.
+        ''' add its controls to the ribbon. A failure is kept as Error_Load with its messages; a disabled
+        ''' add-in keeps whatever information could be read and stays Disable.
         ''' </summary>
         Friend Sub Load(disabled As Boolean, tabs As IList(Of RibbonTab), factory As RibbonFactory)
             Action = If(disabled, AddinAction.Disable, 0)
@@ -61,7 +62,7 @@ Namespace Core
                 instance.Load(tabs, factory)
                 Action = AddinAction.Enable
             Catch ex As Exception
-                Fail(AddinAction.Error_Load, ex)
+                If Not disabled Then Fail(AddinAction.Error_Load, ex)
             End Try
         End Sub
 
