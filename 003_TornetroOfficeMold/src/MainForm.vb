@@ -90,16 +90,17 @@ Partial Public Class MainForm
 
     'Close documents.
     Private Sub CloseMoldDocs()
-        ' The plan is released before the helper. Each field is set to Nothing after Dispose, so
-        ' calling this again, or with nothing open, does nothing.
-        If Not (m_Currentreportplan Is Nothing) Then
-            m_Currentreportplan.Dispose()
-            m_Currentreportplan = Nothing
-        End If
-
+        ' The helper is released before the plan, so a running worker is stopped before the plan it
+        ' reads is emptied. Each field is set to Nothing after Dispose, so calling this again, or
+        ' with nothing open, does nothing.
         If Not (Me.m_reporthelper Is Nothing) Then
             Me.m_reporthelper.Dispose()
             Me.m_reporthelper = Nothing
+        End If
+
+        If Not (m_Currentreportplan Is Nothing) Then
+            m_Currentreportplan.Dispose()
+            m_Currentreportplan = Nothing
         End If
 
     End Sub
@@ -169,13 +170,9 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Appends a row (time, message, source) to the work-state list; Color.Empty keeps the list's
-    ''' own colour. Safe to call from any thread.
+    ''' own colour.
     ''' </summary>
     Private Sub UpdateStatus(ByVal message As String, ByVal color As Color)
-        If Me.InvokeRequired Then
-            Me.Invoke(New Action(Of String, Color)(AddressOf UpdateStatus), message, color)
-            Return
-        End If
         Dim item As ListViewItem = WorkstateListView.Items.Add(Now.ToString("HH:mm:ss"))
         item.SubItems.Add(message)
         item.SubItems.Add(If(m_Currentreportplan Is Nothing, "", m_Currentreportplan.Name))

@@ -77,6 +77,7 @@ Public Class ReportHelper
             OnProgress(_plan.Files.Count, _plan.Name, ProgressEventArgs.ProgressType.Start)
             Dim folder As String = OutputFolder()
             Dim done As Integer = 0
+            Dim failed As Integer = 0
             For Each item As ReportFileItem In _plan.Files
                 If Cancelled Then Exit For
                 OnOperate("正在生成：" & item.Name, OperateEventArgs.OperateType.SetText, Color.Empty)
@@ -86,6 +87,7 @@ Public Class ReportHelper
                     If Generate(item, target) Then OnOperate("已保存：" & target, OperateEventArgs.OperateType.Log, Color.Empty)
                 Catch ex As Exception
                     OnThreadException(item.Name & "：" & ex.Message, item.Path)
+                    failed += 1
                 End Try
                 done += 1
                 OnProgress(done * 100 \ _plan.Files.Count, item.Name, ProgressEventArgs.ProgressType.Percent)
@@ -98,7 +100,11 @@ Public Class ReportHelper
                 End Try
             End If
             OnProgress(done, _plan.Name, ProgressEventArgs.ProgressType.Done)
-            Finish(If(Cancelled, CompletedEventArgs.CompletedType.UserCancel, CompletedEventArgs.CompletedType.OK), folder)
+            If Not Cancelled AndAlso failed = _plan.Files.Count Then
+                Finish(CompletedEventArgs.CompletedType.Error, "没有生成任何文件。")
+            Else
+                Finish(If(Cancelled, CompletedEventArgs.CompletedType.UserCancel, CompletedEventArgs.CompletedType.OK), folder)
+            End If
         Catch ex As Exception
             OnProgress(0, _plan.Name, ProgressEventArgs.ProgressType.Err)
             Finish(CompletedEventArgs.CompletedType.Error, ex.Message)

@@ -37,7 +37,8 @@ Public Class ReportPlanHelper
     End Sub
 
     ''' <summary>
-    ''' Reads the registered plans; a plan whose file is gone or broken is listed as LostFile.
+    ''' Reads the registered plans; a plan whose file or templates are gone, or whose file is broken, is
+    ''' listed as LostFile. Of the stored state only Disabled is kept.
     ''' </summary>
     Friend Shared Function ReadPlanState() As ReportPlanInfoCollection
         Dim plans As New ReportPlanInfoCollection
@@ -51,8 +52,8 @@ Public Class ReportPlanHelper
             Catch ex As Exception
                 plan = New ReportPlanInfo With {.Path = node.GetAttribute("Path"), .State = ReportPlanInfo.ReportPlanState.LostFile}
             End Try
-            If plan.State = ReportPlanInfo.ReportPlanState.Regular Then
-                plan.State = [Enum].Parse(GetType(ReportPlanInfo.ReportPlanState), node.GetAttribute("State"))
+            If plan.State = ReportPlanInfo.ReportPlanState.Regular AndAlso node.GetAttribute("State") = "Disabled" Then
+                plan.State = ReportPlanInfo.ReportPlanState.Disabled
             End If
             plan.PlanId = New Guid(node.GetAttribute("PlanId"))
             plan.Register = CBool(node.GetAttribute("Register"))

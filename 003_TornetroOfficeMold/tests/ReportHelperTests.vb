@@ -96,6 +96,15 @@ Public Class ReportHelperTests
     End Sub
 
     <Fact>
+    Public Sub AValueEveryTemplateFailsOnEndsWithError()
+        Using plan = ReportPlanHelper.LoadFromFile(ReportPlanTests.SamplePlan)
+            plan.Fields("金额").Value = "abc"
+            Assert.Equal(CompletedEventArgs.CompletedType.Error, Generate(plan).Type)
+        End Using
+        Assert.Empty(Directory.GetFiles(output))
+    End Sub
+
+    <Fact>
     Public Sub AMissingTemplateIsReportedAndTheOtherFilesAreSaved()
         Dim copy = Path.Combine(folder, "plan.xml")
         File.Copy(ReportPlanTests.SamplePlan, copy)

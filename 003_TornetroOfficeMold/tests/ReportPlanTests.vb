@@ -76,8 +76,10 @@ Public Class ReportPlanTests
         Dim plans As New ReportPlanInfoCollection
         Dim sample = ReportPlanHelper.GetReportPlanInfo(SamplePlan)
         sample.Key = "typed serial"
+        sample.State = ReportPlanInfo.ReportPlanState.LostFile ' stored at a start its templates were missing
         plans.Add(sample)
         plans.Add(New ReportPlanInfo With {.Path = Path.Combine(folder, "gone.xml"), .PlanId = Guid.NewGuid()})
+        plans.Add(New ReportPlanInfo With {.Path = SamplePlan, .PlanId = Guid.NewGuid(), .State = ReportPlanInfo.ReportPlanState.Disabled})
         plans.DefaultPlan = sample.PlanId
         ReportPlanHelper.SavePlanState(plans)
         Try
@@ -87,7 +89,8 @@ Public Class ReportPlanTests
             Assert.Equal("示例报表", read(sample.PlanId).Name)
             Assert.Equal("typed serial", read(sample.PlanId).Key)
             Assert.False(read(sample.PlanId).Register)
-            Assert.Equal(ReportPlanInfo.ReportPlanState.LostFile, read(1).State)
+            Assert.Equal({ReportPlanInfo.ReportPlanState.Regular, ReportPlanInfo.ReportPlanState.LostFile, ReportPlanInfo.ReportPlanState.Disabled},
+                         read.Select(Function(p) p.State).ToArray())
         Finally
             File.Delete(ReportPlanHelper.StateFile)
         End Try
