@@ -100,10 +100,12 @@ Public Class ReportHelper
                 End Try
             End If
             OnProgress(done, _plan.Name, ProgressEventArgs.ProgressType.Done)
-            If Not Cancelled AndAlso failed = _plan.Files.Count Then
+            If Cancelled Then
+                Finish(CompletedEventArgs.CompletedType.UserCancel, folder)
+            ElseIf failed = _plan.Files.Count Then
                 Finish(CompletedEventArgs.CompletedType.Error, "没有生成任何文件。")
             Else
-                Finish(If(Cancelled, CompletedEventArgs.CompletedType.UserCancel, CompletedEventArgs.CompletedType.OK), folder)
+                Finish(CompletedEventArgs.CompletedType.OK, folder)
             End If
         Catch ex As Exception
             OnProgress(0, _plan.Name, ProgressEventArgs.ProgressType.Err)
