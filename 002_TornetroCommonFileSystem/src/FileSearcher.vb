@@ -181,8 +181,8 @@ Public Class FileSearcher
     ''' Starts searching
     ''' </summary>
     Public Sub StartSearch()
-        'Looking for path exists
-        If (mPath.Length <= 0) Then Return
+        'Looking for path exists, and for no search still running
+        If (mPath.Length <= 0 OrElse mWorker IsNot Nothing) Then Return
 
         'Create worker
         mWorker = New BackgroundWorker
@@ -224,9 +224,9 @@ Public Class FileSearcher
 
         'Create/Renew file all collection
         mFiles = New FileCollection
+        mFolders = New FolderCollection
 
-        ' Runs on the worker thread. AllFiles is replaced for each run, while the Folders root
-        ' is the one kept by this instance.
+        ' Runs on the worker thread. AllFiles and the Folders tree are replaced for each run.
         SearchFile(mPath, Folders)
 
 
@@ -330,12 +330,12 @@ Public Class FileSearcher
                         End If
 
                         ' A wildcard with a dot after its first character also requires the
-                        ' file name to end with the text after its last dot, so "*.txt"
-                        ' requires an ending of "txt". EndsWith compares case-sensitively
-                        ' here, so "A.TXT" fails that test. A wildcard with no dot, or with
-                        ' only a leading dot, skips the test.
-                        If (wildcard.LastIndexOf(".") <= 0 OrElse _
-                            file.EndsWith(wildcard.Substring(wildcard.LastIndexOf(".") + 1))) Then
+                        ' file name to end with the text after its last dot, in any letter
+                        ' case, so "*.txt" requires an ending of "txt" or "TXT". A wildcard with
+                        ' no dot, with only a leading dot, or with * or ? after its last dot,
+                        ' skips the test.
+                        If (wildcard.LastIndexOf(".") <= 0 OrElse wildcard.IndexOfAny("*?".ToCharArray(), wildcard.LastIndexOf(".")) >= 0 OrElse _
+                            file.EndsWith(wildcard.Substring(wildcard.LastIndexOf(".") + 1), StringComparison.OrdinalIgnoreCase)) Then
 
                             file = My.Computer.FileSystem.CombinePath(path, file)
 

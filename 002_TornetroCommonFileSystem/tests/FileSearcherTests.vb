@@ -22,12 +22,16 @@ Public Class FileSearcherTests
     ''' <summary>
     ''' Runs the search on a message loop and returns its events in the order they came.
     ''' </summary>
-    Private Shared Function Search(searcher As FileSearcher, Optional stopAtFirst As Boolean = False) As List(Of String)
+    Private Shared Function Search(searcher As FileSearcher, Optional stopAtFirst As Boolean = False, Optional startTwice As Boolean = False) As List(Of String)
         Dim events As New List(Of String)
         Dim context As New MessageLoopContext
         Dim previous = SynchronizationContext.Current
         SynchronizationContext.SetSynchronizationContext(context)
-        AddHandler searcher.FolderChanged, Sub(s, e) events.Add("Folder " & e.Folder)
+        AddHandler searcher.FolderChanged, Sub(s, e)
+                                               events.Add("Folder " & e.Folder)
+                                               ' Started again while running, then time for a second worker to begin.
+                                               If startTwice AndAlso events.Count = 1 Then searcher.StartSearch() : Thread.Sleep(1000)
+                                           End Sub
         AddHandler searcher.ShowError, Sub(s, e) events.Add("Error " & e.Message)
         AddHandler searcher.Found, Sub(s, e)
                                        events.Add("Found " & e.FileName)
@@ -64,11 +68,26 @@ Public Class FileSearcherTests
     End Sub
 
     <Fact>
-    Public Sub TopLevelSearchWithoutWildcardsTakesEveryFileOfTheFolderOnly()
-        Using searcher As New FileSearcher(root)
+    Public Sub TopLevelSearchWithoutWildcardsOrWithStarDotStarTakesEveryFileOfTheFolderOnly()
+        For Each searcher In {New FileSearcher(root), New FileSearcher(root, FileSearcher.FileSearchType.SearchTopLevelOnly, "*.*")}
+            Using searcher
+                Search(searcher)
+                Assert.Equal({Path.Combine(root, "a.txt"), Path.Combine(root, "b.log")}, searcher.AllFiles.OrderBy(Function(f) f).ToArray())
+                Assert.Empty(searcher.Folders.Folders)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AStartWhileSearchingIsIgnoredAndASearchRunAgainStartsAfresh()
+        Using searcher As New FileSearcher(root, FileSearcher.FileSearchType.SearchAllSubDirectories, "*.txt")
+            Dim events = Search(searcher, startTwice:=True)
+            Assert.Equal({"Completed None"}, events.Where(Function(e) e.StartsWith("Completed")).ToArray())
+            Assert.Equal(3, events.Where(Function(e) e.StartsWith("Found")).Count())
+
             Search(searcher)
-            Assert.Equal({Path.Combine(root, "a.txt"), Path.Combine(root, "b.log")}, searcher.AllFiles.OrderBy(Function(f) f).ToArray())
-            Assert.Empty(searcher.Folders.Folders)
+            Assert.Equal(3, searcher.AllFiles.Count)
+            Assert.Equal(Path.Combine(root, "sub"), searcher.Folders.Folders.Single().Path)
         End Using
     End Sub
 
