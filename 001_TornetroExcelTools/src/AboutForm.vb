@@ -39,19 +39,25 @@ Public NotInheritable Class AboutForm
         GraphicsPathBrush.SurroundColors = New Color() {Color.DarkBlue}
 
         e.Graphics.FillRectangle(GraphicsPathBrush, 0, 0, TitlePicture.Width, TitlePicture.Height)
+        GraphicsPathBrush.Dispose()
+        p.Dispose()
+        Dim titleFont As New Font("宋体", 16, FontStyle.Bold)
+        Dim companyFont As New Font("Calibri", 26)
         Dim appInfo As ApplicationServices.AssemblyInfo = My.Application.Info
         Dim title As String = If(appInfo.Title.Length > 0, appInfo.Title, appInfo.AssemblyName)
 
         ' The gray copy is drawn 2 pixels down and right first so the lighter text lands on top as
         ' a shadow.
-        e.Graphics.DrawString(title, New Font("宋体", 16, FontStyle.Bold), Brushes.Gray, 10.0F, 10.0F)
-        e.Graphics.DrawString(title, New Font("宋体", 16, FontStyle.Bold), Brushes.AliceBlue, 8.0F, 8.0F)
+        e.Graphics.DrawString(title, titleFont, Brushes.Gray, 10.0F, 10.0F)
+        e.Graphics.DrawString(title, titleFont, Brushes.AliceBlue, 8.0F, 8.0F)
 
-        e.Graphics.DrawString(appInfo.Version.ToString, New Font("宋体", 16, FontStyle.Bold), Brushes.Gray, 10.0F, 32.0F)
-        e.Graphics.DrawString(appInfo.Version.ToString, New Font("宋体", 16, FontStyle.Bold), Brushes.AliceBlue, 8.0F, 30.0F)
-        Dim TempSize As SizeF = e.Graphics.MeasureString(appInfo.CompanyName, New Font("Calibri", 26))
-        e.Graphics.DrawString(appInfo.CompanyName, New Font("Calibri", 26), Brushes.Gray, TitlePicture.Width - TempSize.Width - 8.0F, TitlePicture.Height - TempSize.Height - 8.0F)
-        e.Graphics.DrawString(appInfo.CompanyName, New Font("Calibri", 26), Brushes.SkyBlue, TitlePicture.Width - TempSize.Width - 10.0F, TitlePicture.Height - TempSize.Height - 10.0F)
+        e.Graphics.DrawString(appInfo.Version.ToString, titleFont, Brushes.Gray, 10.0F, 32.0F)
+        e.Graphics.DrawString(appInfo.Version.ToString, titleFont, Brushes.AliceBlue, 8.0F, 30.0F)
+        Dim TempSize As SizeF = e.Graphics.MeasureString(appInfo.CompanyName, companyFont)
+        e.Graphics.DrawString(appInfo.CompanyName, companyFont, Brushes.Gray, TitlePicture.Width - TempSize.Width - 8.0F, TitlePicture.Height - TempSize.Height - 8.0F)
+        e.Graphics.DrawString(appInfo.CompanyName, companyFont, Brushes.SkyBlue, TitlePicture.Width - TempSize.Width - 10.0F, TitlePicture.Height - TempSize.Height - 10.0F)
+        titleFont.Dispose()
+        companyFont.Dispose()
     End Sub
 
     Private Sub EmailLinkLabel_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EmailLinkLabel.LinkClicked
@@ -80,7 +86,8 @@ Public NotInheritable Class AboutForm
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim g As Graphics = TitlePicture.CreateGraphics()
         Dim appInfo As ApplicationServices.AssemblyInfo = My.Application.Info
-        Dim TempSize As SizeF = g.MeasureString(appInfo.CompanyName, New Font("Calibri", 26))
+        Dim companyFont As New Font("Calibri", 26)
+        Dim TempSize As SizeF = g.MeasureString(appInfo.CompanyName, companyFont)
         Dim p1 As New PointF(0.0F, 0.0F)
         ' Only the end point's x follows p, so the gradient's length and angle sweep with each
         ' tick.
@@ -89,8 +96,10 @@ Public NotInheritable Class AboutForm
 
         ' This uses the same offset as the SkyBlue layer in Paint, so it overdraws that layer and
         ' leaves the gray shadow visible. The next Paint restores the static colours.
-        g.DrawString(appInfo.CompanyName, New Font("Calibri", 26), LineInBrush, (TitlePicture.Width - TempSize.Width) - 10.0F, TitlePicture.Height - TempSize.Height - 10.0F)
+        g.DrawString(appInfo.CompanyName, companyFont, LineInBrush, (TitlePicture.Width - TempSize.Width) - 10.0F, TitlePicture.Height - TempSize.Height - 10.0F)
         g.Dispose()
+        LineInBrush.Dispose()
+        companyFont.Dispose()
 
         Me.p += s
 

@@ -133,6 +133,7 @@ Public Class AddinManagerForm
                 Config.Addins.Save()
                 .Group = AddinsListView.Groups.Item("Enable")
                 .SubItems(1).Text = "启用"
+                AddinsListView_SelectedIndexChanged(sender, e)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "出错", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -149,6 +150,7 @@ Public Class AddinManagerForm
                 Config.Addins.Save()
                 .Group = AddinsListView.Groups.Item("Disable")
                 .SubItems(1).Text = "禁用"
+                AddinsListView_SelectedIndexChanged(sender, e)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "出错", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -162,13 +164,13 @@ Public Class AddinManagerForm
         With AddinsListView.FocusedItem
             If MessageBox.Show("是否删除插件<" & .Text & ">？删除后不可恢复。", "确认", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
             Try
-                ' Only a disabled add-in has a settings entry to drop. It is removed before
-                ' DeleteAddin runs, so if that step fails the add-in is kept.
+                Application.Addins.DeleteAddin(.Name)
+                ' Only a disabled add-in has a settings entry to drop. It is removed after
+                ' DeleteAddin, so if that step fails the add-in stays disabled.
                 If .Group.Name = "Disable" Then
                     Config.Addins.Remove(.Name)
                     Config.Addins.Save()
                 End If
-                Application.Addins.DeleteAddin(.Name)
                 ' The row is removed only after DeleteAddin returns without error.
                 .Remove()
             Catch ex As Exception
