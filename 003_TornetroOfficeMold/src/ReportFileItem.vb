@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class ReportFileItem
     Private Marks_ As New ReportMarkItemCollection
+    Friend FileType_ As FileTypes
     Public Enum FileTypes
         Other = 0
         Word = 1
@@ -24,9 +25,11 @@ Public Class ReportFileItem
 
     ''' <summary>
     ''' 文件类型：Word，Excel，Other
+    ''' The type given to ReportFileItemCollection.Add; with Other, the one the path's extension shows.
     ''' </summary>
     Public ReadOnly Property FileType() As FileTypes
         Get
+            If FileType_ <> FileTypes.Other Then Return FileType_
             Select Case IO.Path.GetExtension(Path).ToLowerInvariant()
                 Case ".doc", ".docx", ".docm", ".dot", ".dotx", ".dotm"
                     Return FileTypes.Word

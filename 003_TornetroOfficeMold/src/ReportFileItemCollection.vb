@@ -15,6 +15,7 @@ Public Class ReportFileItemCollection
         Dim item As New ReportFileItem
         item.Name = Name
         item.Path = Path
+        item.FileType_ = FileType
         MyBase.Add(item)
         Return item
     End Function
