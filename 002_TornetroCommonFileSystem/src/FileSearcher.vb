@@ -11,16 +11,16 @@ Public Class FileSearcher
 #Region "Events"
 
     Public Delegate Sub FoundEventHandler(sender As Object, e As FoundEventArgs)
-    Public Shadows Event Found As FoundEventHandler
+    Public Event Found As FoundEventHandler
 
     Public Delegate Sub FolderChangedEventHandler(sender As Object, e As FolderChangedEventArgs)
-    Public Shadows Event FolderChanged As FolderChangedEventHandler
+    Public Event FolderChanged As FolderChangedEventHandler
 
     Public Delegate Sub CompletedEventHandler(sender As Object, e As CompletedEventArgs)
-    Public Shadows Event Completed As CompletedEventHandler
+    Public Event Completed As CompletedEventHandler
 
     Public Delegate Sub ShowErrorEventHandler(sender As Object, e As ErrorEventArgs)
-    Public Shadows Event ShowError As ShowErrorEventHandler
+    Public Event ShowError As ShowErrorEventHandler
 
 #End Region
 
@@ -239,22 +239,22 @@ Public Class FileSearcher
         ' Events are routed by the simple type name of UserState, so a new payload class needs
         ' its own branch here or it is silently dropped. This handler runs on the context that
         ' called RunWorkerAsync, not on the search thread.
-        Dim data As String = TypeName(e.UserState)
+        Dim stateTypeName As String = TypeName(e.UserState)
 
         'File found
-        If data = GetType(FileSearcher.FoundEventArgs).Name Then
+        If stateTypeName = GetType(FileSearcher.FoundEventArgs).Name Then
             RaiseEvent Found(Me, CType(e.UserState, FileSearcher.FoundEventArgs))
             Return
         End If
 
         'Folder changed
-        If data = GetType(FileSearcher.FolderChangedEventArgs).Name Then
+        If stateTypeName = GetType(FileSearcher.FolderChangedEventArgs).Name Then
             RaiseEvent FolderChanged(Me, CType(e.UserState, FileSearcher.FolderChangedEventArgs))
             Return
         End If
 
         'Check error type
-        If data = GetType(FileSearcher.ErrorEventArgs).Name Then
+        If stateTypeName = GetType(FileSearcher.ErrorEventArgs).Name Then
             RaiseEvent ShowError(Me, CType(e.UserState, FileSearcher.ErrorEventArgs))
         End If
     End Sub
@@ -401,7 +401,7 @@ Public Class FileSearcher
                 For Each subFolder As String In My.Computer.FileSystem.GetDirectories(path)
 
                     'Create new folder item
-                    SearchFile(subFolder, folders.Folders.Parent(subFolder))
+                    SearchFile(subFolder, folders.Folders.AddFolder(subFolder))
 
                 Next
             Catch ex As Exception
@@ -521,11 +521,11 @@ Public Class FileSearcher
         ''' it so the recursion can fill it. SearchFile calls this on a node's Folders, so a
         ''' folder's subfolders are the items of its Folders collection, not of the node itself.
         ''' </summary>
-        Friend Function Parent(path As String) As FolderCollection
-            Dim tmpCollection As New FolderCollection(path)
+        Friend Function AddFolder(path As String) As FolderCollection
+            Dim folder As New FolderCollection(path)
 
-            Me.Items.Add(tmpCollection)
-            Return tmpCollection
+            Me.Items.Add(folder)
+            Return folder
 
         End Function
 
