@@ -4,8 +4,8 @@ Imports System.Drawing.Drawing2D
 Public NotInheritable Class AboutForm
 
 #Region " 私有字段 "
-    Private p As Integer
-    Private s As Integer = 5
+    Private gradientEnd As Integer
+    Private gradientStep As Integer = 5
 #End Region
 
 #Region " 窗体代码 (修改标题/程序集信息请打开““项目 > 属性... > 应用程序””菜单选项) "
@@ -27,20 +27,19 @@ Public NotInheritable Class AboutForm
         CopyrightLabel.Text = appInfo.Copyright
     End Sub
 
-    Private Sub LogoPictureBox_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TitlePicture.Paint
+    Private Sub TitlePicture_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TitlePicture.Paint
         ' The radius is the banner's diagonal, so the ellipse centred on the top-left corner
         ' covers the whole rectangle. For 392 x 92 this gives about 403.
         Dim radius As Integer = CInt(Math.Sqrt(CDbl(TitlePicture.Width) ^ 2 + CDbl(TitlePicture.Height) ^ 2))
-        ' This local p hides the field p, which the tick handler reaches only as Me.p.
-        Dim p As New GraphicsPath()
-        p.AddEllipse(radius * (-1), radius * (-1), radius * 2, radius * 2)
-        Dim GraphicsPathBrush As New PathGradientBrush(p)
+        Dim path As New GraphicsPath()
+        path.AddEllipse(-radius, -radius, radius * 2, radius * 2)
+        Dim GraphicsPathBrush As New PathGradientBrush(path)
         GraphicsPathBrush.CenterColor = Color.SteelBlue
         GraphicsPathBrush.SurroundColors = New Color() {Color.DarkBlue}
 
         e.Graphics.FillRectangle(GraphicsPathBrush, 0, 0, TitlePicture.Width, TitlePicture.Height)
         GraphicsPathBrush.Dispose()
-        p.Dispose()
+        path.Dispose()
         Dim titleFont As New Font("宋体", 16, FontStyle.Bold)
         Dim companyFont As New Font("Calibri", 26)
         Dim appInfo As ApplicationServices.AssemblyInfo = My.Application.Info
@@ -53,9 +52,9 @@ Public NotInheritable Class AboutForm
 
         e.Graphics.DrawString(appInfo.Version.ToString, titleFont, Brushes.Gray, 10.0F, 32.0F)
         e.Graphics.DrawString(appInfo.Version.ToString, titleFont, Brushes.AliceBlue, 8.0F, 30.0F)
-        Dim TempSize As SizeF = e.Graphics.MeasureString(appInfo.CompanyName, companyFont)
-        e.Graphics.DrawString(appInfo.CompanyName, companyFont, Brushes.Gray, TitlePicture.Width - TempSize.Width - 8.0F, TitlePicture.Height - TempSize.Height - 8.0F)
-        e.Graphics.DrawString(appInfo.CompanyName, companyFont, Brushes.SkyBlue, TitlePicture.Width - TempSize.Width - 10.0F, TitlePicture.Height - TempSize.Height - 10.0F)
+        Dim companySize As SizeF = e.Graphics.MeasureString(appInfo.CompanyName, companyFont)
+        e.Graphics.DrawString(appInfo.CompanyName, companyFont, Brushes.Gray, TitlePicture.Width - companySize.Width - 8.0F, TitlePicture.Height - companySize.Height - 8.0F)
+        e.Graphics.DrawString(appInfo.CompanyName, companyFont, Brushes.SkyBlue, TitlePicture.Width - companySize.Width - 10.0F, TitlePicture.Height - companySize.Height - 10.0F)
         titleFont.Dispose()
         companyFont.Dispose()
     End Sub
@@ -87,28 +86,28 @@ Public NotInheritable Class AboutForm
         Dim g As Graphics = TitlePicture.CreateGraphics()
         Dim appInfo As ApplicationServices.AssemblyInfo = My.Application.Info
         Dim companyFont As New Font("Calibri", 26)
-        Dim TempSize As SizeF = g.MeasureString(appInfo.CompanyName, companyFont)
+        Dim companySize As SizeF = g.MeasureString(appInfo.CompanyName, companyFont)
         Dim p1 As New PointF(0.0F, 0.0F)
-        ' Only the end point's x follows p, so the gradient's length and angle sweep with each
+        ' Only the end point's x follows gradientEnd, so the gradient's length and angle sweep with each
         ' tick.
-        Dim p2 As New PointF(Me.p, 20.0F)
+        Dim p2 As New PointF(Me.gradientEnd, 20.0F)
         Dim LineInBrush As LinearGradientBrush = New LinearGradientBrush(p1, p2, Color.Blue, Color.SkyBlue)
 
         ' This uses the same offset as the SkyBlue layer in Paint, so it overdraws that layer and
         ' leaves the gray shadow visible. The next Paint restores the static colours.
-        g.DrawString(appInfo.CompanyName, companyFont, LineInBrush, (TitlePicture.Width - TempSize.Width) - 10.0F, TitlePicture.Height - TempSize.Height - 10.0F)
+        g.DrawString(appInfo.CompanyName, companyFont, LineInBrush, (TitlePicture.Width - companySize.Width) - 10.0F, TitlePicture.Height - companySize.Height - 10.0F)
         g.Dispose()
         LineInBrush.Dispose()
         companyFont.Dispose()
 
-        Me.p += s
+        Me.gradientEnd += gradientStep
 
-        ' The field p bounces between 0 and 200 in steps of 5. Reaching 200 flips s to -5, and
+        ' gradientEnd bounces between 0 and 200 in steps of 5. Reaching 200 flips the step to -5, and
         ' reaching 0 flips it back to 5, so the sequence runs 0, 5, …, 200, 195, …, 0.
-        If Me.p >= 200 Then
-            s = -5
-        ElseIf Me.p <= 0 Then
-            s = 5
+        If Me.gradientEnd >= 200 Then
+            gradientStep = -5
+        ElseIf Me.gradientEnd <= 0 Then
+            gradientStep = 5
         End If
     End Sub
 

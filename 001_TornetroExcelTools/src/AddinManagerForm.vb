@@ -44,18 +44,18 @@ Public Class AddinManagerForm
             Exit Sub
         End If
         ' These group names must match the keys added in AddinManagerForm_Shown.
-        Dim follow As String = AddinsListView.FocusedItem.Group.Name
-        If follow = "Enable" Then
+        Dim groupName As String = AddinsListView.FocusedItem.Group.Name
+        If groupName = "Enable" Then
             EnableButton.Enabled = False
             DisableButton.Enabled = True
             DeleteButton.Enabled = True
             ErrorsButton.Visible = False
-        ElseIf follow = "Disable" Then
+        ElseIf groupName = "Disable" Then
             EnableButton.Enabled = True
             DisableButton.Enabled = False
             ErrorsButton.Visible = False
             DeleteButton.Enabled = True
-        ElseIf follow = "Error" Then
+        ElseIf groupName = "Error" Then
             EnableButton.Enabled = False
             DisableButton.Enabled = True
             DeleteButton.Enabled = True
@@ -79,28 +79,27 @@ Public Class AddinManagerForm
             .Groups.Add("Disable", "已禁用插件")
             .Groups.Add("Error", "加载出错插件")
 
-            Dim __addin As Addin
-            For Each __addin In Application.Addins
+            For Each loadedAddin As Addin In Application.Addins
                 ' Error flags are tested before Enable and Disable, so an add-in carrying an error
                 ' flag alongside either one is listed as failed. An add-in with none of these
                 ' flags is not listed at all.
-                If (__addin.Action And Addin.AddinAction.Error_Load) = Addin.AddinAction.Error_Load OrElse (__addin.Action And Addin.AddinAction.Error_Uninstall) = Addin.AddinAction.Error_Uninstall OrElse (__addin.Action And Addin.AddinAction.Error_Unload) = Addin.AddinAction.Error_Unload Then
-                    With .Items.Add(__addin.Info.Name)
+                If (loadedAddin.Action And Addin.AddinAction.Error_Load) = Addin.AddinAction.Error_Load OrElse (loadedAddin.Action And Addin.AddinAction.Error_Uninstall) = Addin.AddinAction.Error_Uninstall OrElse (loadedAddin.Action And Addin.AddinAction.Error_Unload) = Addin.AddinAction.Error_Unload Then
+                    With .Items.Add(loadedAddin.Info.Name)
                         ' The item's Name holds the add-in path, and every handler below uses it
                         ' as the key into Application.Addins and Config.Addins.
-                        .Name = __addin.Info.Path
+                        .Name = loadedAddin.Info.Path
                         .SubItems.Add("出错")
                         .Group = AddinsListView.Groups("Error")
                     End With
-                ElseIf (__addin.Action And Addin.AddinAction.Enable) = Addin.AddinAction.Enable Then
-                    With .Items.Add(__addin.Info.Name)
-                        .Name = __addin.Info.Path
+                ElseIf (loadedAddin.Action And Addin.AddinAction.Enable) = Addin.AddinAction.Enable Then
+                    With .Items.Add(loadedAddin.Info.Name)
+                        .Name = loadedAddin.Info.Path
                         .SubItems.Add("启用")
                         .Group = AddinsListView.Groups("Enable")
                     End With
-                ElseIf (__addin.Action And Addin.AddinAction.Disable) = Addin.AddinAction.Disable Then
-                    With .Items.Add(__addin.Info.Name)
-                        .Name = __addin.Info.Path
+                ElseIf (loadedAddin.Action And Addin.AddinAction.Disable) = Addin.AddinAction.Disable Then
+                    With .Items.Add(loadedAddin.Info.Name)
+                        .Name = loadedAddin.Info.Path
                         .SubItems.Add("禁用")
                         .Group = AddinsListView.Groups("Disable")
                     End With
