@@ -8,7 +8,7 @@ Friend NotInheritable Class AboutDialog
     Private _remainingSeconds As Integer
 
 #Region "UI界面相关设置"
-    Private Sub SplashForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 设置 Logo
         LogoPicture.Image = My.Resources.Coming
 
@@ -23,7 +23,7 @@ Friend NotInheritable Class AboutDialog
         CopyrightLabel.Text = appInfo.Copyright
     End Sub
 
-    Private Sub SplashForm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub AboutDialog_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
     End Sub
 
     Private Sub HomepageLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HomepageLinkLabel.LinkClicked

@@ -5,9 +5,9 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 #Region "声明模块级变量 Private locale fields"
-    Private m_reporthelper As ReportHelper
+    Private m_ReportHelper As ReportHelper
     Private m_AllReportPlanInfo As ReportPlanInfoCollection
-    Private m_Currentreportplan As ReportPlan
+    Private m_CurrentReportPlan As ReportPlan
 #End Region
 
 #Region "参数表单数组处理"
@@ -16,7 +16,7 @@ Partial Public Class MainForm
         If e.ClickedItem Is StartToolStripButton Then
             StartReport()
         ElseIf e.ClickedItem Is StopStripButton Then
-            If m_reporthelper IsNot Nothing Then m_reporthelper.Stop()
+            If m_ReportHelper IsNot Nothing Then m_ReportHelper.Stop()
         ElseIf e.ClickedItem Is OptionToolStripButton Then
             OptionDialog.ShowOption(Me)
         ElseIf e.ClickedItem Is AboutToolStripButton Then
@@ -31,26 +31,26 @@ Partial Public Class MainForm
     ''' left empty is refused.
     ''' </summary>
     Private Sub StartReport()
-        If m_Currentreportplan Is Nothing Then
+        If m_CurrentReportPlan Is Nothing Then
             output("请先选择方案。")
             Return
         End If
         FieldsDataGridView.EndEdit()
         For Each row As DataGridViewRow In FieldsDataGridView.Rows
-            Dim field As ReportFieldItem = m_Currentreportplan.Fields(CStr(row.Cells(0).Value))
+            Dim field As ReportFieldItem = m_CurrentReportPlan.Fields(CStr(row.Cells(0).Value))
             field.Value = CStr(row.Cells(1).Value)
             If field.Required AndAlso String.IsNullOrEmpty(field.Value) Then
                 output(String.Format("请填写必填项：{0}", field.Name))
                 Return
             End If
         Next
-        If m_reporthelper IsNot Nothing Then m_reporthelper.Dispose()
-        m_reporthelper = New ReportHelper(m_Currentreportplan)
-        AddHandler m_reporthelper.ThreadException, AddressOf MoldHelper_ThreadException
-        AddHandler m_reporthelper.Progress, AddressOf MoldHelper_Progress
-        AddHandler m_reporthelper.Operate, AddressOf MoldHelper_Operate
-        AddHandler m_reporthelper.Completed, AddressOf MoldHelper_Completed
-        m_reporthelper.Start()
+        If m_ReportHelper IsNot Nothing Then m_ReportHelper.Dispose()
+        m_ReportHelper = New ReportHelper(m_CurrentReportPlan)
+        AddHandler m_ReportHelper.ThreadException, AddressOf MoldHelper_ThreadException
+        AddHandler m_ReportHelper.Progress, AddressOf MoldHelper_Progress
+        AddHandler m_ReportHelper.Operate, AddressOf MoldHelper_Operate
+        AddHandler m_ReportHelper.Completed, AddressOf MoldHelper_Completed
+        m_ReportHelper.Start()
     End Sub
 
     '在更改所选单元格中的值时引发。
@@ -93,14 +93,14 @@ Partial Public Class MainForm
         ' The helper is released before the plan, so a running worker is stopped before the plan it
         ' reads is emptied. Each field is set to Nothing after Dispose, so calling this again, or
         ' with nothing open, does nothing.
-        If Not (Me.m_reporthelper Is Nothing) Then
-            Me.m_reporthelper.Dispose()
-            Me.m_reporthelper = Nothing
+        If Not (Me.m_ReportHelper Is Nothing) Then
+            Me.m_ReportHelper.Dispose()
+            Me.m_ReportHelper = Nothing
         End If
 
-        If Not (m_Currentreportplan Is Nothing) Then
-            m_Currentreportplan.Dispose()
-            m_Currentreportplan = Nothing
+        If Not (m_CurrentReportPlan Is Nothing) Then
+            m_CurrentReportPlan.Dispose()
+            m_CurrentReportPlan = Nothing
         End If
 
     End Sub
@@ -148,12 +148,12 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub OpenPlan(ByVal info As ReportPlanInfo)
         Me.CloseMoldDocs()
-        m_Currentreportplan = ReportPlanHelper.LoadFromFile(info.Path)
+        m_CurrentReportPlan = ReportPlanHelper.LoadFromFile(info.Path)
         FieldsDataGridView.Rows.Clear()
-        For Each field As ReportFieldItem In m_Currentreportplan.Fields
+        For Each field As ReportFieldItem In m_CurrentReportPlan.Fields
             If field.ValueGrundlagen = ReportFieldItem.ValueGrundlagens.UserInput Then FieldsDataGridView.Rows.Add(field.Name, field.DefaultValue)
         Next
-        ReportNameLabel.Text = m_Currentreportplan.Name
+        ReportNameLabel.Text = m_CurrentReportPlan.Name
     End Sub
 
     Private Sub New2MenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -175,7 +175,7 @@ Partial Public Class MainForm
     Private Sub UpdateStatus(ByVal message As String, ByVal color As Color)
         Dim item As ListViewItem = WorkstateListView.Items.Add(Now.ToString("HH:mm:ss"))
         item.SubItems.Add(message)
-        item.SubItems.Add(If(m_Currentreportplan Is Nothing, "", m_Currentreportplan.Name))
+        item.SubItems.Add(If(m_CurrentReportPlan Is Nothing, "", m_CurrentReportPlan.Name))
         If Not color.IsEmpty Then item.ForeColor = color
         item.EnsureVisible()
     End Sub
@@ -191,14 +191,14 @@ Partial Public Class MainForm
 
     Private Sub MoldHelper_Progress(ByVal sender As Object, ByVal e As ProgressEventArgs)
         With e
-            If .Type = Tornetro.Office.ProgressEventArgs.ProgressType.Percent Then
+            If .Type = ProgressEventArgs.ProgressType.Percent Then
             ElseIf .Type = ProgressEventArgs.ProgressType.Step Then
             End If
         End With
     End Sub
     Private Sub MoldHelper_Operate(ByVal sender As Object, ByVal e As OperateEventArgs)
         With e
-            If .Type = Tornetro.Office.OperateEventArgs.OperateType.SetText Then
+            If .Type = OperateEventArgs.OperateType.SetText Then
                 ' SetText entries use Color.Empty, while Log entries carry the colour supplied by
                 ' the event.
                 UpdateStatus(.Operate, Color.Empty)
@@ -210,9 +210,9 @@ Partial Public Class MainForm
 
     Private Sub MoldHelper_Completed(ByVal sender As Object, ByVal e As CompletedEventArgs)
         With e
-            If .Type = Tornetro.Office.CompletedEventArgs.CompletedType.OK Then
+            If .Type = CompletedEventArgs.CompletedType.OK Then
                 UpdateStatus("Completed.", Color.Green)
-                MessageBoxForm._instance = New MessageBoxForm With {.Message = "报表已生成：" & m_Currentreportplan.Name}
+                MessageBoxForm._instance = New MessageBoxForm With {.Message = "报表已生成：" & m_CurrentReportPlan.Name}
                 MessageBoxForm._instance.Show()
             ElseIf .Type = CompletedEventArgs.CompletedType.Nothing Then
                 UpdateStatus("No result.", Color.Green)
@@ -239,7 +239,7 @@ Partial Public Class MainForm
     Private Sub tpMain_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub MoldMainForm_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub MainForm_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
     End Sub
 
 #End Region

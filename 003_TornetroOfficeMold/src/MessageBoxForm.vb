@@ -4,7 +4,7 @@ Public Class MessageBoxForm
     Private pStepY As Integer
     Friend Shared _instance As MessageBoxForm
 
-    Private Sub Timer1_Tick(ByVal d As Object, ByVal e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         ' Clearing the shared field after disposing keeps it from pointing at a closed form.
         Me.Dispose()
         _instance = Nothing
@@ -19,7 +19,7 @@ Public Class MessageBoxForm
         End Set
     End Property
 
-    Private Sub Timer2_Tick(ByVal d As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Dim tmpX As Integer
         Dim tmpY As Integer
 
@@ -53,13 +53,13 @@ Public Class MessageBoxForm
 
     End Sub
 
-    Private Sub MessageBoxForm_Load(ByVal d As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MessageBoxForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         pStepX = 2
         pStepY = 2
         Timer1.Start()
         Timer2.Start()
     End Sub
 
-    Private Sub MessageBoxForm_Paint(ByVal d As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub MessageBoxForm_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
     End Sub
 End Class

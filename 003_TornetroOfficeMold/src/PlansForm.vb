@@ -8,7 +8,7 @@ Public Class PlansForm
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         Me.list = list
-        Init()
+        ListPlans()
     End Sub
     Public ReadOnly Property Changed() As Boolean
         Get
@@ -22,25 +22,24 @@ Public Class PlansForm
             frm.Text = "添加方案"
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim p As ReportPlanInfo = frm.Source
-                Call Init(p)
+                MakePlanIdUnique(p)
                 list.Add(p)
-                Init()
+                ListPlans()
 
             End If
         End Using
     End Sub
     ''' <summary>
-    ''' Gives d an Id that no plan in list already has. With no collision, or an empty list, the Id
-    ''' stays as it was.
+    ''' Gives plan an Id that no plan in list already has. With no collision, or an empty list, the
+    ''' Id stays as it was.
     ''' </summary>
-    Private Sub Init(ByRef d As ReportPlanInfo)
-        Dim b As Boolean = True
-        Do While b
-            For Each c As ReportPlanInfo In list
-                If d.PlanId = c.PlanId Then
+    Private Sub MakePlanIdUnique(ByRef plan As ReportPlanInfo)
+        Do
+            For Each other As ReportPlanInfo In list
+                If plan.PlanId = other.PlanId Then
                     ' After a new Guid is drawn, the scan restarts from the first plan, because
                     ' the new value must be checked against every plan, not just the rest.
-                    d.PlanId = Guid.NewGuid
+                    plan.PlanId = Guid.NewGuid
                     Continue Do
 
                 End If
@@ -56,18 +55,18 @@ Public Class PlansForm
                 ' The row index is used as a position in list, so ListView1 rows must stay in list
                 ' order. MultiSelect is off, so only one row can be selected.
                 list.RemoveAt(ListView1.SelectedIndices(0))
-                Init()
+                ListPlans()
 
             End If
 
         End If
     End Sub
 
-    Private Sub ReportListForm_FormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PlansForm_FormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
 
-    Private Sub ReportListForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub PlansForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
 
     End Sub
 
@@ -93,7 +92,7 @@ Public Class PlansForm
     ''' <summary>
     ''' Lists the plans in the list's order; the default plan is shown in bold.
     ''' </summary>
-    Private Sub Init()
+    Private Sub ListPlans()
         ListView1.Items.Clear()
         For Each p As ReportPlanInfo In list
             With ListView1.Items.Add(p.Name)
@@ -109,7 +108,7 @@ Public Class PlansForm
     Private Sub DefaultToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultToolStripButton.Click
         If ListView1.SelectedIndices.Count > 0 Then
             list.DefaultPlan = list(ListView1.SelectedIndices(0)).PlanId
-            Init()
+            ListPlans()
         End If
     End Sub
 

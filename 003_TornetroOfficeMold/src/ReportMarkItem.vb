@@ -41,8 +41,8 @@ Public Class ReportMarkItem
     ''' <summary>
     ''' Keeps the reference, not a copy, so later changes to that collection show here.
     ''' </summary>
-    Friend Sub ResolveFields(ByRef d As ReportFieldItemCollection)
-        Fields_ = d
+    Friend Sub ResolveFields(ByRef fields As ReportFieldItemCollection)
+        Fields_ = fields
     End Sub
 #End Region
 
