@@ -20,16 +20,16 @@ Partial Class KeyInfoForm
     End Property
 
     Private Sub CancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles Cancel.Click
-        Me.DialogResult = DialogResult.Cancel
+        MyClass.DialogResult = DialogResult.Cancel
     End Sub
 
-    Private Sub OkClick(ByVal sender As Object, ByVal e As EventArgs) Handles OK.Click
+    Private Sub okclick(ByVal sender As Object, ByVal e As EventArgs) Handles OK.Click
         If Me.SerialTextBox.Text.Trim().Length = 0 Then
             Me.RegError.SetError(Me.SerialTextBox, "请输入序列号。")
             Return
         End If
         Me.RegError.SetError(Me.SerialTextBox, "")
-        Me.DialogResult = DialogResult.OK
+        MyClass.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub KeyInfoForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -47,7 +47,7 @@ Partial Class KeyInfoForm
         End Using
     End Function
 
-    Private Sub CopyClick(ByVal sender As Object, ByVal e As EventArgs) Handles Copy.Click
+    Private Sub copyClick(ByVal sender As Object, ByVal e As EventArgs) Handles Copy.Click
         ' Copies the authorization code, not the machine code; data placed this way is dropped
         ' from the clipboard when the application exits.
         Clipboard.SetDataObject(Me.GuidTextBox.Text)
